@@ -1,0 +1,5 @@
+Partial Public Class Main
+    Inherits System.Windows.Forms.Form
+
+
+End Class
