@@ -141,7 +141,7 @@ Partial Public Class Main
             Dim TempNode As TreeNode
             Logic.NoteGroup.AllGroup()
             TreeView2.Nodes.Clear()
-            NoteGroupTotal = Logic.NoteGroup.AllGroupName.Count
+            _public.NoteGroupTotal = Logic.NoteGroup.AllGroupName.Count
             For I = 0 To Logic.NoteGroup.AllGroupName.Count - 1
                 TempNode = New TreeNode
                 TempNode.Text = Logic.NoteGroup.AllId(I) & "." & Logic.NoteGroup.AllGroupName(I)
@@ -226,7 +226,7 @@ Partial Public Class Main
         ' Once the password has been entered correctly, OnceLogin stops later calls from asking
         ' again for the life of this form.
         If OnceLogin Then Return True
-        Dim Password As String = NotePassword.GetPassword
+        Dim Password As String = Logic.NotePassword.GetPassword
         If Password = "NOTE_MASTER_PASSWORD_PLACEHOLDER" Then Return True
         ' Only the typed input is trimmed. The stored password is compared exactly as returned.
         If InputBox("请您输入管理密码！", "心情日记密码").Trim = Password Then
@@ -701,7 +701,6 @@ Partial Public Class Main
     End Sub
 
 #End Region
-    Private Const MaxLength As Integer = 20
     Private Sub MenuItem_MeasureItem(ByVal sender As Object, ByVal e As MeasureItemEventArgs) Handles MenuItem2.MeasureItem, MenuItem4.MeasureItem, MenuItem5.MeasureItem, MenuItem8.MeasureItem, MenuItem16.MeasureItem, MenuItem18.MeasureItem, MenuItem19.MeasureItem, MenuItem24.MeasureItem, MenuItem25.MeasureItem, MenuItem9.MeasureItem, MenuItem26.MeasureItem, MenuItem27.MeasureItem, mnuNotePassword.MeasureItem, mnuNoteCannelPassword.MeasureItem, MenuItem15.MeasureItem, MenuItem17.MeasureItem, MenuItem28.MeasureItem, MenuItem29.MeasureItem, MenuItem30.MeasureItem, MenuItem31.MeasureItem, MenuItem34.MeasureItem, MenuItem35.MeasureItem, MenuItem7.MeasureItem, MenuItem37.MeasureItem, MenuItem38.MeasureItem, MenuItem39.MeasureItem, MenuItem40.MeasureItem, MenuItem41.MeasureItem, MenuItem42.MeasureItem, MenuItem43.MeasureItem, MenuItem45.MeasureItem, MenuItem48.MeasureItem, MenuItem50.MeasureItem, MenuItem51.MeasureItem, MenuItem53.MeasureItem, MenuItem54.MeasureItem, MenuItem55.MeasureItem, MenuItem56.MeasureItem, MenuItem57.MeasureItem, MenuItem58.MeasureItem, MenuItem61.MeasureItem, MenuItem62.MeasureItem, MenuItem36.MeasureItem
         ' A fixed sample string is measured in the form font instead of each item's text, so every
         ' owner-drawn item gets the same size. The height is MaxLength (20), and the width is the

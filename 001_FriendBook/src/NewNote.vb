@@ -22,10 +22,10 @@ Partial Public Class newNote
         Try
             Dim Index As Integer
             Dim Count As Object
-            NoteGroup.AllGroup()
-            Count = NoteGroup.AllGroupName.Count
+            Logic.NoteGroup.AllGroup()
+            Count = Logic.NoteGroup.AllGroupName.Count
             For Index = 0 To Count - 1
-                Me.cmbGroup.Items.Add(NoteGroup.AllId(Index) & "." & NoteGroup.AllGroupName(Index))
+                Me.cmbGroup.Items.Add(Logic.NoteGroup.AllId(Index) & "." & Logic.NoteGroup.AllGroupName(Index))
             Next
         Catch eee As Exception
             MsgBox(eee.Message & eee.Source, MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "孤心夜雪提示！")

@@ -108,7 +108,7 @@ Partial Public Class PhotoList
             ' groupid is read only after GetInfo(ID) has been called for this ID.
             _Friend.GetInfo(ID)
             group = _Friend.groupid
-            group &= "." & FriendGroup.GetInfo(group)
+            group &= "." & Logic.FriendGroup.GetInfo(group)
             Dim info As New OneFriend(ID, friendName, group)
             Dim MDI As Main = Me.MdiParent
             ' The new form is shown only when OpenOnce returns False. Otherwise it is disposed

@@ -47,7 +47,7 @@ Public Class TopTenNote
             If NoteGroupID = -1 Then
                 Note.GetInfo(GetID(SelectTreeNode.Text))
                 NoteGroupID = Note.GroupID
-                NoteGroupName = NoteGroup.GetInfo(NoteGroupID)
+                NoteGroupName = Logic.NoteGroup.GetInfo(NoteGroupID)
             End If
             Dim SL As New OneNote(GetID(SelectTreeNode.Text), GetName(SelectTreeNode.Text), CStr(NoteGroupID) & "." & NoteGroupName)
             Dim Fm As Form

@@ -28,10 +28,10 @@ Partial Public Class NewFriend
     End Sub
 
     Private Sub NewFriend_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        FriendGroup.AllGroup()
+        Logic.FriendGroup.AllGroup()
         Dim i As Integer
-        For i = 0 To FriendGroup.AllGroupName.Count - 1 '为“所在组”的combobox装载数据
-            cmbGroup.Items.Add(FriendGroup.AllId(i) & "." & FriendGroup.AllGroupName(i))
+        For i = 0 To Logic.FriendGroup.AllGroupName.Count - 1 '为“所在组”的combobox装载数据
+            cmbGroup.Items.Add(Logic.FriendGroup.AllId(i) & "." & Logic.FriendGroup.AllGroupName(i))
         Next
     End Sub
 

@@ -1,0 +1,8 @@
+Public Class About
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+End Class
