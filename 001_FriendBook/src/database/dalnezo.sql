@@ -6,7 +6,7 @@ create table friend (uid integer primary key autoincrement, name text, sex text,
   phone text, handset text, email text, qq text, web text, address text, photo text, other text,
   groupid integer);
 create table note (nid integer primary key autoincrement, ntitle text,
-  ndate text default (datetime('now', 'localtime')), nheart text, nweather text, nbody text,
+  ndate text default (strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime')), nheart text, nweather text, nbody text,
   ngroupid integer);
 create table userinfo (uid integer primary key autoincrement, username text, password text);
 create table notepassword (uid integer primary key autoincrement, password text);
