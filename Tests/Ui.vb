@@ -8,7 +8,8 @@ Imports Logic
 ''' Test helper: a fresh database from the shipped schema for every test, Main opened as the
 ''' program opens it, and the program's message and input boxes answered from a queue. An answer
 ''' is a button text ("Yes", "No", "OK", "Cancel") for a message box, or the text to type for an
-''' input box (Nothing cancels it). A dialog with no answer left is cancelled and recorded.
+''' input box (Nothing cancels it), or "user/password" for a Login window (Nothing cancels it). A
+''' dialog with no answer left is cancelled and recorded.
 ''' </summary>
 Public MustInherit Class UiTest
     Implements IDisposable
@@ -53,6 +54,8 @@ Public MustInherit Class UiTest
     Private Sub Pump_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Pump.Tick
         For Each f As Form In Application.OpenForms
             If Not f.Modal OrElse Not f.Visible Then Continue For
+            ' A Login waits while its own message box is open.
+            If TypeOf f Is Login AndAlso f IsNot Application.OpenForms(Application.OpenForms.Count - 1) Then Continue For
             Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim buttons As New List(Of Button)
             Dim box As TextBox = Nothing
@@ -69,7 +72,16 @@ Public MustInherit Class UiTest
                 Exit Sub
             End If
             Dim reply As String = Answers.Dequeue()
-            If box IsNot Nothing Then
+            If TypeOf f Is Login Then
+                ' A Login is answered "user/password", or Nothing for 取消.
+                If reply Is Nothing Then
+                    CType(f, Login).btnCannel.PerformClick()
+                Else
+                    CType(f, Login).txtUserName.Text = reply.Split("/"c)(0)
+                    CType(f, Login).txtPassword.Text = reply.Split("/"c)(1)
+                    CType(f, Login).btnOk.PerformClick()
+                End If
+            ElseIf box IsNot Nothing Then
                 If reply Is Nothing Then
                     buttons.Find(Function(b) b.Text = "Cancel").PerformClick()
                 Else
