@@ -1,0 +1,265 @@
+Imports System.Reflection
+Imports FriendBook
+Imports Logic
+
+Public Class MainTests
+    Inherits UiTest
+
+    ''' <summary>Raises a control's event as the user would, through its protected OnX method.</summary>
+    Private Shared Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
+        target.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(target, New Object() {e})
+    End Sub
+
+    ' Each test that leaves through Application.Exit calls DoEvents after it: the quit message
+    ' it posts would otherwise end the next test's first message box at once.
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
+        Dim limit As DateTime = Now.AddSeconds(5)
+        While Not done() AndAlso Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    Private Shared Function Children(ByVal m As Main) As List(Of String)
+        Return m.MdiChildren.Select(Function(f) f.Text).ToList()
+    End Function
+
+    ' Logic reports each new entry in a message box; the setup answers it and forgets it.
+    Private Sub AddFriend(ByVal name As String, ByVal birthday As Date, ByVal group As Long)
+        Answer("OK")
+        _Friend.NewFriend(name, "男", birthday, "", "", "", "", "", "", "", "", group)
+        Shown.Clear()
+    End Sub
+
+    Private Sub AddNote(ByVal title As String)
+        Answer("OK")
+        Note.NewNote(title, "晴", "好", "正文", 1)
+        Shown.Clear()
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickShowsEntriesAndOpensThemBehindTheNotePassword()
+        AddFriend("张三", Today.AddDays(40), 1)
+        AddNote("日记一")
+        Logic.NotePassword.Update("pw")
+        Dim m As Main = OpenMain()
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(0)
+        Raise(m.TreeView1, "DoubleClick", EventArgs.Empty)
+        Assert.Equal({"1.张三"}, NodeTexts(m.TreeView1.Nodes(0).Nodes))
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(0)
+        Raise(m.TreeView1, "DoubleClick", EventArgs.Empty)
+        Assert.Contains("1.张三", Children(m))
+        m.TreeView2.SelectedNode = m.TreeView2.Nodes(0)
+        Answer("bad", "OK")
+        Raise(m.TreeView2, "DoubleClick", EventArgs.Empty)
+        Assert.Empty(m.TreeView2.Nodes(0).Nodes)
+        Assert.Contains("密码错误！您无权查看心情日记", Shown)
+        Answer("pw")
+        Raise(m.TreeView2, "DoubleClick", EventArgs.Empty)
+        Assert.Equal({"1.日记一"}, NodeTexts(m.TreeView2.Nodes(0).Nodes))
+        m.TreeView2.SelectedNode = m.TreeView2.Nodes(0).Nodes(0)
+        m.noteShow.PerformClick()
+        Assert.Contains("1.日记一", Children(m))
+    End Sub
+
+    <Fact>
+    Public Sub ContextMenusOfferGroupOrEntryCommandsAndKeepGroupOne()
+        AddFriend("张三", Today.AddDays(40), 1)
+        Logic.NoteGroup.NewGroup("旅行")
+        Dim m As Main = OpenMain()
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(0)
+        Raise(m.TreeView1, "DoubleClick", EventArgs.Empty)
+        Raise(m.ContextMenu1, "Popup", EventArgs.Empty)
+        Assert.True(m.mnuGroupTotal.Visible And Not m.mnuFriendShow.Visible And Not m.mnuFriendMove.Visible)
+        Assert.False(m.mnuGroupDel.Enabled Or m.mnuGroupUpdate.Enabled)
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(0)
+        Raise(m.ContextMenu1, "Popup", EventArgs.Empty)
+        Assert.True(m.mnuFriendShow.Visible And m.MnuFriendDel.Visible And Not m.mnuGroupDel.Visible And Not m.mnuGroupNew.Visible)
+        m.TreeView2.SelectedNode = m.TreeView2.Nodes(1)
+        Raise(m.ContextMenu2, "Popup", EventArgs.Empty)
+        Assert.True(m.noteGroupDel.Visible And m.noteGroupDel.Enabled And Not m.noteShow.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub GroupRenameRefusesEmptyAndTakenNamesAndTheNodeFollows()
+        Logic.FriendGroup.NewGroup("同学")
+        Logic.FriendGroup.NewGroup("同事")
+        Logic.NoteGroup.NewGroup("旅行")
+        Dim m As Main = OpenMain()
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(1)
+        Answer("")
+        m.mnuGroupUpdate.PerformClick()
+        Answer("同事", "No")
+        m.mnuGroupUpdate.PerformClick()
+        Assert.Equal({"已经有一个组叫同事了！是否重新输入！"}, Shown.Where(Function(s) s.StartsWith("已经")))
+        Assert.Equal("2.同学", m.TreeView1.Nodes(1).Text)
+        Answer("同事", "Yes", "老同学")
+        m.mnuGroupUpdate.PerformClick()
+        Assert.Equal("2.老同学", m.TreeView1.Nodes(1).Text)
+        Assert.Equal("老同学", Logic.FriendGroup.GetInfo(2))
+        m.TreeView2.SelectedNode = m.TreeView2.Nodes(1)
+        Answer("游记")
+        m.noteGroupMod.PerformClick()
+        Assert.Equal("2.游记", m.TreeView2.Nodes(1).Text)
+        Assert.Equal("游记", Logic.NoteGroup.GetInfo(2))
+        Assert.Empty(Unanswered)
+    End Sub
+
+    <Fact>
+    Public Sub GroupDeleteAsksAndTakesTheEntriesWithIt()
+        Logic.FriendGroup.NewGroup("同学")
+        AddFriend("张三", Today.AddDays(40), 2)
+        Logic.NoteGroup.NewGroup("旅行")
+        Dim m As Main = OpenMain()
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(1)
+        Answer("No")
+        m.mnuGroupDel.PerformClick()
+        Assert.Equal(2, m.TreeView1.Nodes.Count)
+        Answer("Yes")
+        m.mnuGroupDel.PerformClick()
+        Assert.Equal({"1.我的好友"}, NodeTexts(m.TreeView1.Nodes))
+        Assert.Equal("0", _Friend.Total().ToString())
+        m.TreeView2.SelectedNode = m.TreeView2.Nodes(1)
+        Answer("Yes")
+        m.noteGroupDel.PerformClick()
+        Assert.Equal({"1.心情日记"}, NodeTexts(m.TreeView2.Nodes))
+        Logic.NoteGroup.AllGroup()
+        Assert.Equal(1, Logic.NoteGroup.AllGroupName.Count)
+        Assert.Equal({"‘同学’组不是一个空组，如果删除其中朋友也将被删除！", "‘同学’组不是一个空组，如果删除其中朋友也将被删除！", "是不是真的删除’旅行‘组！"}, Shown)
+    End Sub
+
+    <Fact>
+    Public Sub GroupCommandsOpenWindowsAndTellCounts()
+        AddFriend("张三", Today.AddDays(40), 1)
+        AddNote("日记一")
+        Dim m As Main = OpenMain()
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(0)
+        m.TreeView2.SelectedNode = m.TreeView2.Nodes(0)
+        m.mnuGroupFriend.PerformClick()
+        m.noteGroupNote.PerformClick()
+        m.mnuGroupAdmin.PerformClick()
+        m.noteGroupAdmin.PerformClick()
+        Assert.Equal({"添加朋友", "写日记", "好友分组管理", "日记分组管理"}, Children(m))
+        Answer("OK", "OK", "OK", "OK")
+        m.mnuGroupTotal.PerformClick()
+        m.MenuItem35.PerformClick()
+        m.noteGroupTotal.PerformClick()
+        m.MenuItem34.PerformClick()
+        Assert.Equal({"[我的好友]组共有1位朋友！", "您共有1位朋友！", "[心情日记]组共有1篇日记！", "您共有1篇日记！"}, Shown)
+    End Sub
+
+    <Fact>
+    Public Sub NotePasswordIsSetAndCancelledBehindTheOldOne()
+        Dim m As Main = OpenMain()
+        Answer(Nothing, " ")
+        m.mnuNotePassword.PerformClick()
+        m.mnuNotePassword.PerformClick()
+        m.MenuItem13.PerformClick()
+        Assert.False(m.mnuNoteCannelPassword.Enabled)
+        Answer("pw")
+        m.mnuNotePassword.PerformClick()
+        Assert.Equal("pw", Logic.NotePassword.GetPassword())
+        m.MenuItem13.PerformClick()
+        Assert.True(m.mnuNoteCannelPassword.Enabled)
+        m = OpenMain()
+        Answer("bad", "OK")
+        m.mnuNoteCannelPassword.PerformClick()
+        Assert.Equal("pw", Logic.NotePassword.GetPassword())
+        Answer("pw", "Yes")
+        m.mnuNoteCannelPassword.PerformClick()
+        Assert.Equal("NOTE_MASTER_PASSWORD_PLACEHOLDER", Logic.NotePassword.GetPassword())
+        m.MenuItem13.PerformClick()
+        Assert.False(m.mnuNoteCannelPassword.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub WindowMenuClosesLaysOutAndHidesThePanelAndExitAsksOnce()
+        Dim m As Main = OpenMain()
+        m.MenuItem42.PerformClick()
+        m.MenuItem28.PerformClick()
+        m.MenuItem31.PerformClick()
+        Assert.Equal(m.MdiChildren(0).Top, m.MdiChildren(1).Top)
+        Assert.NotEqual(m.MdiChildren(0).Left, m.MdiChildren(1).Left)
+        m.MenuItem4.PerformClick()
+        Assert.Equal(1, m.MdiChildren.Length)
+        m.MenuItem42.PerformClick()
+        m.MenuItem5.PerformClick()
+        Application.DoEvents()
+        Assert.Empty(m.MdiChildren)
+        m.MenuItem27.PerformClick()
+        Assert.False(m.Panel1.Visible Or m.Splitter1.Visible Or m.MenuItem27.Checked)
+        m.MenuItem27.PerformClick()
+        Assert.True(m.Panel1.Visible And m.MenuItem27.Checked)
+        Answer("No", "No", "No")
+        m.MenuItem2.PerformClick()
+        m.btnShutDown.PerformClick()
+        m.Close()
+        Assert.False(m.IsDisposed)
+        Answer("Yes")
+        m.MenuItem2.PerformClick()
+        Application.DoEvents()
+        Assert.True(m.IsDisposed)
+        Assert.Equal(4, Shown.Count)
+        Assert.Empty(Unanswered)
+    End Sub
+
+    <Fact>
+    Public Sub RestoreBringsBackTheLastBackup()
+        Dim db As String = Application.StartupPath & "\database\dalnezo.dat"
+        Directory.CreateDirectory(Application.StartupPath & "\database")
+        File.Copy(Path.Combine(DataFolder, "dalnezo.sql"), Application.StartupPath & "\database\dalnezo.sql", True)
+        UserInfo.SetConnectString("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & db)
+        Try
+            Dim m As Main = OpenMain()
+            Answer("Yes", "OK")
+            m.MenuItem24.PerformClick()
+            Logic.FriendGroup.NewGroup("同学")
+            m.MenuItem26.PerformClick()
+            Assert.Equal(2, m.TreeView1.Nodes.Count)
+            Answer("Yes", "OK")
+            m.MenuItem25.PerformClick()
+            Assert.Equal({"1.我的好友"}, NodeTexts(m.TreeView1.Nodes))
+            Assert.Equal({"数据库备份成功！", "数据库还原成功！"}, Shown.Where(Function(s) s.StartsWith("数据库")))
+        Finally
+            File.Delete(db)
+            File.Delete(db & ".bak")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClockRunsBirthdaysAreNamedOnceAndLockAsksForLogin()
+        AddFriend("李四", Today, 1)
+        MessageOnce = False
+        Answer("OK")
+        Dim m As Main = OpenMain()
+        WaitFor(Function() Shown.Count > 0 AndAlso m.StatusBarPanel4.Text <> "时间")
+        Assert.Equal({"今天是[李四]的生日！"}, Shown)
+        Assert.Equal(Now.ToString("yyyy-MM-dd"), m.StatusBarPanel4.Text.Substring(0, 10))
+        m.MenuItem26.PerformClick()
+        WaitFor(Function() Not m.Timer2.Enabled)
+        Assert.Equal(1, Shown.Count)
+        Answer("admin/admin")
+        m.btnLock.PerformClick()
+        Assert.True(m.Visible)
+        Answer(New String() {Nothing})
+        m.btnLock.PerformClick()
+        Application.DoEvents()
+        Assert.True(m.IsDisposed)
+        Assert.DoesNotContain("您是否真的退出联系册！", Shown)
+    End Sub
+
+    <Fact>
+    Public Sub ToolbarButtonsDoWhatTheirTipsSay()
+        Dim m As Main = OpenMain()
+        Answer("newpw", "Yes")
+        Raise(m.ToolBar1, "ButtonClick", New ToolBarButtonClickEventArgs(m.ToolBarButton3))
+        Assert.True(UserInfo.Verify("admin", "newpw"))
+        Raise(m.ToolBar1, "ButtonClick", New ToolBarButtonClickEventArgs(m.ToolBarButton13))
+        Raise(m.ToolBar1, "ButtonClick", New ToolBarButtonClickEventArgs(m.ToolBarButton16))
+        Assert.Equal({"好友分组管理", "写日记"}, Children(m))
+        Answer("No")
+        Raise(m.ToolBar1, "ButtonClick", New ToolBarButtonClickEventArgs(m.ToolBarButton26))
+        Assert.Equal("您是否真的退出联系册！", Shown.Last())
+    End Sub
+
+End Class
