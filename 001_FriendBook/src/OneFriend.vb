@@ -67,7 +67,7 @@ Public Class OneFriend
             txtOther.Text = _Friend.other
             photoname = _Friend.photo
             If IO.File.Exists(Application.StartupPath & "\photo\" & photoname) Then
-                photo.Image = Image.FromFile(Application.StartupPath & "\photo\" & photoname)
+                photo.Image = Image.FromFile(New FileInfo(Application.StartupPath & "\photo\" & photoname).FullName)
             Else
                 photo.Image = ImageList1.Images(0)
                 ' Stays False when a photo file exists. While it is True, a rename leaves the
@@ -118,7 +118,7 @@ Public Class OneFriend
                     photoname = FriendID & "." & txtName.Text.Trim & ext
                     f.MoveTo(Application.StartupPath & "\photo\" & photoname)
                     _Friend.UpdatePhoto(FriendID, photoname)
-                    photo.Image = Image.FromFile(Application.StartupPath & "\photo\" & photoname)
+                    photo.Image = Image.FromFile(New FileInfo(Application.StartupPath & "\photo\" & photoname).FullName)
                 End If
                 Dim mymain As Main = CType(MdiParent, Main)
                 ' The old node text is built from FriendName, so this must run before FriendName
@@ -163,7 +163,7 @@ Public Class OneFriend
                 f.CopyTo(Application.StartupPath & "\photo\" & photoname, True)
                 ' Cleared so a later rename moves this copied file.
                 FriendNoPhoto = False
-                photo.Image = Image.FromFile(Application.StartupPath & "\photo\" & photoname)
+                photo.Image = Image.FromFile(New FileInfo(Application.StartupPath & "\photo\" & photoname).FullName)
                 _Friend.UpdatePhoto(FriendID, photoname)
             Else
                 ' On cancel the disposed image must be replaced, either with the default picture
@@ -171,7 +171,7 @@ Public Class OneFriend
                 If FriendNoPhoto Then
                     photo.Image = ImageList1.Images(0)
                 Else
-                    photo.Image = Image.FromFile(Application.StartupPath & "\photo\" & oldpic)
+                    photo.Image = Image.FromFile(New FileInfo(Application.StartupPath & "\photo\" & oldpic).FullName)
                 End If
             End If
         Catch ex As Exception
