@@ -151,10 +151,9 @@ Public Class FriendTests
         _Friend.GetIdByName("赵六")
         Dim id As Long = CLng(_Friend.AllID(0))
         Photos.Add(Path.Combine(PhotoFolder, id & ".赵六.png"))
-        Dim one As New OneFriend(id, "赵六", "1.我的好友")
-        one.MdiParent = m
-        one.Show()
-        Assert.Equal(7, one.photo.Image.Width)
+        m.TreeView1.SelectedNode = Expand(m, "1.我的好友").Nodes(0)
+        m.mnuFriendShow.PerformClick()
+        Assert.Equal(7, Child(Of OneFriend)(m).photo.Image.Width)
     End Sub
 
 End Class

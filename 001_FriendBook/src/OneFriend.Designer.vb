@@ -463,7 +463,8 @@ Partial Class OneFriend
         Me.photo.Location = New System.Drawing.Point(0, 0)
         Me.photo.Name = "photo"
         Me.photo.Size = New System.Drawing.Size(224, 176)
-        Me.photo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        ' Mono does not draw an AutoSize picture that is set while its tab is hidden.
+        Me.photo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.photo.TabIndex = 0
         Me.photo.TabStop = False
         '
