@@ -20,13 +20,13 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Asks for a group name; empty input or Cancel does nothing, and a name in use is refused
-    ''' as the group windows refuse it.
+    ''' Asks for a group name under the given title; empty input or Cancel does nothing, and a name
+    ''' in use is refused as the group windows refuse it.
     ''' </summary>
-    Private Function NewGroupName(ByVal AllGroupName As ArrayList, ByVal Fill As Action) As String
+    Private Function NewGroupName(ByVal Title As String, ByVal AllGroupName As ArrayList, ByVal Fill As Action) As String
         Dim ls_new As String
         While True
-            ls_new = InputBox("请输入组的名字：", "添加一个新组")
+            ls_new = InputBox("请输入组的名字：", Title)
             If ls_new = "" Then Return ""
             Fill()
             If AllGroupName.IndexOf(ls_new) = -1 Then Return ls_new
@@ -35,7 +35,7 @@ Partial Public Class Main
     End Function
 
     Public Sub mnuGroupNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGroupNew.Click
-        Dim ls_new As String = NewGroupName(Logic.FriendGroup.AllGroupName, AddressOf Logic.FriendGroup.AllGroup)
+        Dim ls_new As String = NewGroupName("添加一个新组", Logic.FriendGroup.AllGroupName, AddressOf Logic.FriendGroup.AllGroup)
         If ls_new = "" Then Exit Sub
         Logic.FriendGroup.NewGroup(ls_new)
         ShowFriendGroup()
@@ -43,7 +43,7 @@ Partial Public Class Main
 
     Public Sub noteGroupNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noteGroupNew.Click
         If Not Me.CanReadNote() Then Exit Sub
-        Dim ls_new As String = NewGroupName(Logic.NoteGroup.AllGroupName, AddressOf Logic.NoteGroup.AllGroup)
+        Dim ls_new As String = NewGroupName("添加一个新组", Logic.NoteGroup.AllGroupName, AddressOf Logic.NoteGroup.AllGroup)
         If ls_new = "" Then Exit Sub
         Logic.NoteGroup.NewGroup(ls_new)
         ShowNoteGroup()

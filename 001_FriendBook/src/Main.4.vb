@@ -93,37 +93,25 @@ Partial Public Class Main
 #End Region
 
 #Region "组命令"
-    ''' <summary>
-    ''' Asks for a new name for the group node as the group windows' Button3 do; the node takes the
-    ''' new name. Returns "" when nothing changed.
-    ''' </summary>
-    Private Function RenameGroup(ByVal MyNode As TreeNode, ByVal AllGroupName As ArrayList, ByVal Fill As Action) As String
-        Dim ls_new As String
-        While True
-            ls_new = InputBox("请输入组的名字：", "修改’" + GetName(MyNode.Text) + "‘ 组的名字！")
-            If ls_new = "" Then Return ""
-            Fill()
-            If AllGroupName.IndexOf(ls_new) = -1 Then
-                MyNode.Text = GetID(MyNode.Text) & "." & ls_new
-                Return ls_new
-            End If
-            If MsgBox("已经有一个组叫" + ls_new + "了！是否重新输入！", 68, "晨风提示！") = MsgBoxResult.No Then Return ""
-        End While
-    End Function
-
     Private Sub mnuGroupUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGroupUpdate.Click
         Dim MyNode As TreeNode = TreeView1.SelectedNode
         If MyNode Is Nothing Then Exit Sub
-        Dim ls_new As String = RenameGroup(MyNode, Logic.FriendGroup.AllGroupName, AddressOf Logic.FriendGroup.AllGroup)
-        If ls_new <> "" Then Logic.FriendGroup.ModGroupInfo(GetID(MyNode.Text), ls_new)
+        ' Refused and retried as the group windows' Button3 do; the node takes the new name.
+        Dim ls_new As String = NewGroupName("修改’" + GetName(MyNode.Text) + "‘ 组的名字！", Logic.FriendGroup.AllGroupName, AddressOf Logic.FriendGroup.AllGroup)
+        If ls_new = "" Then Exit Sub
+        Logic.FriendGroup.ModGroupInfo(GetID(MyNode.Text), ls_new)
+        MyNode.Text = GetID(MyNode.Text) & "." & ls_new
     End Sub
 
     Private Sub noteGroupMod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noteGroupMod.Click
         Dim MyNode As TreeNode = TreeView2.SelectedNode
         If MyNode Is Nothing Then Exit Sub
         If Not Me.CanReadNote() Then Exit Sub
-        Dim ls_new As String = RenameGroup(MyNode, Logic.NoteGroup.AllGroupName, AddressOf Logic.NoteGroup.AllGroup)
-        If ls_new <> "" Then Logic.NoteGroup.ModGroupInfo(GetID(MyNode.Text), ls_new)
+        ' Refused and retried as the group windows' Button3 do; the node takes the new name.
+        Dim ls_new As String = NewGroupName("修改’" + GetName(MyNode.Text) + "‘ 组的名字！", Logic.NoteGroup.AllGroupName, AddressOf Logic.NoteGroup.AllGroup)
+        If ls_new = "" Then Exit Sub
+        Logic.NoteGroup.ModGroupInfo(GetID(MyNode.Text), ls_new)
+        MyNode.Text = GetID(MyNode.Text) & "." & ls_new
     End Sub
 
     Private Sub mnuGroupDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGroupDel.Click
