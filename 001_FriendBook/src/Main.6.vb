@@ -457,6 +457,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub noteGroupTen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noteGroupTen.Click
+        If Not Me.CanReadNote() Then Exit Sub
         Dim MyNode As TreeNode = TreeView2.SelectedNode
         Dim NewForm As New TopTenNote(GetID(MyNode.Text), GetName(MyNode.Text))
         If Me.OpenOnce(NewForm) = False Then
@@ -593,9 +594,9 @@ Partial Public Class Main
                     ' The cursor file path is relative to the current working directory, not to
                     ' Application.StartupPath.
                     Me.Cursor = New System.Windows.Forms.Cursor("cursor\move.cur")
-                    ' Selection follows the pointer during the drag, and MouseUp reads it back as
-                    ' the destination.
-                    Me.TreeView1.SelectedNode = Me.TreeView1.GetNodeAt(e.X, e.Y)
+                    ' Selection follows the pointer over nodes during the drag (over empty space the
+                    ' last one stays), and MouseUp reads it back as the destination.
+                    If Not Me.TreeView1.GetNodeAt(e.X, e.Y) Is Nothing Then Me.TreeView1.SelectedNode = Me.TreeView1.GetNodeAt(e.X, e.Y)
                 End If
             End If
 
@@ -668,7 +669,7 @@ Partial Public Class Main
                     Me.CanMove = True
                     Me.Collapse(TreeView2, Me.DropNode.Parent)
                     Me.Cursor = New System.Windows.Forms.Cursor("cursor\move.cur")
-                    Me.TreeView2.SelectedNode = Me.TreeView2.GetNodeAt(e.X, e.Y)
+                    If Not Me.TreeView2.GetNodeAt(e.X, e.Y) Is Nothing Then Me.TreeView2.SelectedNode = Me.TreeView2.GetNodeAt(e.X, e.Y)
 
                 End If
             End If
