@@ -67,7 +67,7 @@ Partial Public Class PhotoList
         ' Shows the nine indexes before this page. FirstPhoto 9 gives 0 to 8.
         Previous = New PhotoList(FirstPhoto - 9, FirstPhoto - 1)
         Previous.MdiParent = Me.MdiParent
-        Me.Finalize()
+        Me.Close()
         Previous.Show()
     End Sub
 
@@ -76,7 +76,7 @@ Partial Public Class PhotoList
         ' LastPhoto 8 gives 9 to 17. The new form clamps the end to the last file when it loads.
         NextPhoto = New PhotoList(LastPhoto + 1, LastPhoto + 9)
         NextPhoto.MdiParent = Me.MdiParent
-        Me.Finalize()
+        Me.Close()
         NextPhoto.Show()
     End Sub
 
