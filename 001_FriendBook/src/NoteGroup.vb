@@ -8,6 +8,14 @@ Partial Class NoteGroup
 
     End Sub
 
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Me.Close()
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The form must be shown as an MDI child of Main, since its parent is used directly.
         Dim m As Main = Me.MdiParent
