@@ -313,6 +313,7 @@ Partial Public Class Main
         Me.Hide()
         Dim frmLogin As New Login
         If frmLogin.ShowDialog() = DialogResult.OK Then
+            StatusBarPanel3.Text = UserName
             Me.Show()
         Else
             Leaving = True
