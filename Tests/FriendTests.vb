@@ -86,6 +86,21 @@ Public Class FriendTests
     End Sub
 
     <Fact>
+    Public Sub PhotoPagesReplaceEachOther()
+        For i As Integer = 0 To 9
+            Dim photo As String = "fbtest-" & Guid.NewGuid().ToString("N") & ".png"
+            Photos.Add(NewPhoto(Path.Combine(PhotoFolder, photo)))
+            AddFriend("友" & i, i.ToString(), photo)
+        Next
+        Dim m As Main = OpenMain()
+        m.MenuItem7.PerformClick()
+        Child(Of PhotoList)(m).btnNext.PerformClick()
+        Assert.Equal({"好友照片从[9--9]张"}, m.MdiChildren.OfType(Of PhotoList)().Select(Function(f) f.Text))
+        Child(Of PhotoList)(m).btnPrevious.PerformClick()
+        Assert.Equal({"好友照片从[0--8]张"}, m.MdiChildren.OfType(Of PhotoList)().Select(Function(f) f.Text))
+    End Sub
+
+    <Fact>
     Public Sub BatchDeletesCheckedFriends()
         AddFriend("甲", "1")
         Dim id As Long = AddFriend("乙", "2")

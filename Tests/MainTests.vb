@@ -51,6 +51,9 @@ Public Class MainTests
         Assert.Contains("1.张三", Children(m))
         m.TreeView2.SelectedNode = m.TreeView2.Nodes(0)
         Answer("bad", "OK")
+        m.noteGroupTen.PerformClick()
+        Assert.Empty(m.MdiChildren.OfType(Of TopTenNote)())
+        Answer("bad", "OK")
         Raise(m.TreeView2, "DoubleClick", EventArgs.Empty)
         Assert.Empty(m.TreeView2.Nodes(0).Nodes)
         Assert.Contains("密码错误！您无权查看心情日记", Shown)
@@ -60,6 +63,48 @@ Public Class MainTests
         m.TreeView2.SelectedNode = m.TreeView2.Nodes(0).Nodes(0)
         m.noteShow.PerformClick()
         Assert.Contains("1.日记一", Children(m))
+    End Sub
+
+    ' Drags a node with the left button up onto a group in small steps, as a hand moves.
+    Private Shared Sub Drag(ByVal tree As TreeView, ByVal node As TreeNode, ByVal group As TreeNode)
+        Dim x As Integer = node.Bounds.X + 5
+        Dim y As Integer = node.Bounds.Y + node.Bounds.Height \ 2
+        Dim target As Integer = group.Bounds.Y + group.Bounds.Height \ 2
+        Raise(tree, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+        For at As Integer = y To target Step -3
+            Raise(tree, "MouseMove", New MouseEventArgs(MouseButtons.Left, 0, x, at, 0))
+        Next
+        Raise(tree, "MouseMove", New MouseEventArgs(MouseButtons.Left, 0, x, target, 0))
+        Raise(tree, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, x, target, 0))
+    End Sub
+
+    <Fact>
+    Public Sub DraggingAnEntryUpOntoAnOpenGroupMovesIt()
+        Logic.FriendGroup.NewGroup("同学")
+        Logic.NoteGroup.NewGroup("旅行")
+        AddFriend("张三", Today.AddDays(40), 1)
+        AddFriend("李四", Today.AddDays(40), 1)
+        AddFriend("王五", Today.AddDays(40), 2)
+        AddNote("日记一")
+        AddNote("日记二")
+        Answer("OK")
+        Note.NewNote("日记三", "晴", "好", "正文", 2)
+        Dim m As Main = OpenMain()
+        For Each tree As TreeView In {m.TreeView1, m.TreeView2}
+            For Each group As TreeNode In tree.Nodes
+                tree.SelectedNode = group
+                Raise(tree, "DoubleClick", EventArgs.Empty)
+            Next
+            tree.ExpandAll()
+            Drag(tree, tree.Nodes(1).Nodes(0), tree.Nodes(0))
+        Next
+        Assert.Equal({"1.张三", "2.李四", "3.王五"}, NodeTexts(m.TreeView1.Nodes(0).Nodes))
+        _Friend.GetInfo(3)
+        Assert.Equal(1L, _Friend.groupid)
+        Assert.Equal({"1.日记一", "2.日记二", "3.日记三"}, NodeTexts(m.TreeView2.Nodes(0).Nodes).OrderBy(Function(t) t))
+        Note.GetInfo(3)
+        Assert.Equal(1L, Note.GroupID)
+        Assert.DoesNotContain("您是否真的退出联系册！", Shown)
     End Sub
 
     <Fact>
@@ -146,6 +191,14 @@ Public Class MainTests
         m.noteGroupTotal.PerformClick()
         m.MenuItem34.PerformClick()
         Assert.Equal({"[我的好友]组共有1位朋友！", "您共有1位朋友！", "[心情日记]组共有1篇日记！", "您共有1篇日记！"}, Shown)
+        Dim g As NoteGroup = m.MdiChildren.OfType(Of NoteGroup)().Single()
+        g.Button4.PerformClick()
+        Assert.True(g.IsDisposed)
+        m.noteGroupAdmin.PerformClick()
+        g = m.MdiChildren.OfType(Of NoteGroup)().Single()
+        g.TabControl1.SelectedIndex = 1
+        g.Button6.PerformClick()
+        Assert.True(g.IsDisposed)
     End Sub
 
     <Fact>
@@ -238,9 +291,11 @@ Public Class MainTests
         m.MenuItem26.PerformClick()
         WaitFor(Function() Not m.Timer2.Enabled)
         Assert.Equal(1, Shown.Count)
-        Answer("admin/admin")
+        UserInfo.NewUser("tom", "pw")
+        Answer("tom/pw")
         m.btnLock.PerformClick()
         Assert.True(m.Visible)
+        Assert.Equal("tom", m.StatusBarPanel3.Text)
         Answer(New String() {Nothing})
         m.btnLock.PerformClick()
         Application.DoEvents()
