@@ -1,12 +1,7 @@
-Imports System.Threading
 Imports Logic
-Imports System.ComponentModel
 
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
-#Region " Windows Form Designer generated code "
-
-#End Region
 
     ' True while ExitPro or the lock leaves the program, so Closing does not ask again.
     Dim Leaving As Boolean = False
