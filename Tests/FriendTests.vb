@@ -135,7 +135,7 @@ Public Class FriendTests
         f.Button1.PerformClick()
         Assert.Equal({id & ".王小明"}, f.ListBox1.Items.Cast(Of String)())
         f.ListBox1.SelectedIndex = 0
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ListBox1, New Object() {EventArgs.Empty})
+        Raise(f.ListBox1, "DoubleClick", EventArgs.Empty)
         Assert.Equal(id & ".王小明", Child(Of OneFriend)(m).Text)
     End Sub
 

@@ -1,14 +1,8 @@
-Imports System.Reflection
 Imports FriendBook
 Imports Logic
 
 Public Class MainTests
     Inherits UiTest
-
-    ''' <summary>Raises a control's event as the user would, through its protected OnX method.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
-        target.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(target, New Object() {e})
-    End Sub
 
     ' Each test that leaves through Application.Exit calls DoEvents after it: the quit message
     ' it posts would otherwise end the next test's first message box at once.

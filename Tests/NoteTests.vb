@@ -22,10 +22,6 @@ Public Class NoteTests
         GetType(Main).GetMethod("ShowNoteInfo", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, New Object() {_public.GetID(group.Text), group})
     End Sub
 
-    Private Sub DoubleClick(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     Private Function Child(Of T As Form)(ByVal m As Main) As T
         Return m.MdiChildren.OfType(Of T)().Single()
     End Function
@@ -79,7 +75,7 @@ Public Class NoteTests
         f.TextBox1.Text = "红楼"
         f.Button1.PerformClick()
         f.ListView1.Items(0).Selected = True
-        DoubleClick(f.ListView1)
+        Raise(f.ListView1, "DoubleClick", EventArgs.Empty)
         Dim one As OneNote = Child(Of OneNote)(m)
         Assert.Equal(ids(1) & ".读书", one.Text)
         Assert.Equal("2.工作", one.cmbGroup.Text)
@@ -107,7 +103,7 @@ Public Class NoteTests
         Dim f As TopTenNote = Child(Of TopTenNote)(m)
         For Each n As TreeNode In f.TreeView1.Nodes
             f.TreeView1.SelectedNode = n
-            DoubleClick(f.TreeView1)
+            Raise(f.TreeView1, "DoubleClick", EventArgs.Empty)
         Next
         Dim ones As OneNote() = m.MdiChildren.OfType(Of OneNote)().ToArray()
         Assert.Equal("1.心情日记", ones.Single(Function(o) o.Text = ids(0) & ".旅行").cmbGroup.Text)

@@ -43,6 +43,11 @@ Public MustInherit Class UiTest
         Return frm
     End Function
 
+    ''' <summary>Raises a control's event as the user would, through its protected OnX method.</summary>
+    Protected Shared Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
+        target.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(target, New Object() {e})
+    End Sub
+
     Protected Function NodeTexts(ByVal nodes As TreeNodeCollection) As List(Of String)
         Dim texts As New List(Of String)
         For Each n As TreeNode In nodes
