@@ -33,8 +33,8 @@ namespace Provider
             mycmd.CommandText = SqlString;
 
             mycon.Open();
-            mycmd.ExecuteNonQuery();
-            mycon.Close();
+            try { mycmd.ExecuteNonQuery(); }
+            finally { mycon.Close(); }
         }
 
         public static Object ExecuteOne(string SqlString)
@@ -46,10 +46,8 @@ namespace Provider
             mycmd.CommandText = SqlString;
 
             mycon.Open();
-            Object o = mycmd.ExecuteScalar();
-            mycon.Close();
-
-            return o;
+            try { return mycmd.ExecuteScalar(); }
+            finally { mycon.Close(); }
         }
 
         public static void replace(ref string str)
