@@ -1,6 +1,8 @@
 Imports Provider
 Public Class NotePassword
     Public Shared Sub Update(ByVal password As String)
+        ' The marker for no password is kept as it is; a password is kept as a salted hash.
+        If password <> "NOTE_MASTER_PASSWORD_PLACEHOLDER" Then password = UserInfo.HashPassword(password)
         OleDB.replace(password)
         Dim sql As String
         sql = "update [notepassword] set [password]='" & password & "'"

@@ -12,6 +12,7 @@ Public Class UserInfo
     Public Shared Sub NewUser(ByVal UserName As String, ByVal Password As String)
         OleDB.replace(UserName)
         OleDB.replace(Password)
+        Password = HashPassword(Password)
         Dim sql As String = "insert into [Userinfo]([username],[password]) " & _
                   "values('" & UserName & "','" & Password & "')"
         Try
@@ -35,6 +36,7 @@ Public Class UserInfo
         OleDB.replace(OldName)
         OleDB.replace(NewName)
         OleDB.replace(password)
+        password = HashPassword(password)
 
         Dim sql As String = "update [userinfo] set [username]='" & NewName & "',[password]='" & password & "' where [username]='" & OldName & "'"
         Try
@@ -47,14 +49,14 @@ Public Class UserInfo
     Public Shared Function Verify(ByVal UserName As String, ByVal Password As String) As Boolean
         OleDB.replace(UserName)
         OleDB.replace(Password)
-        Dim sql As String = "select * from userinfo where [username]='" & UserName & "' and [password]='" & Password & "'"
+        ' The stored password is a salted hash, so it is compared here and not in the query.
+        Dim sql As String = "select * from userinfo where [username]='" & UserName & "'"
         Try
             Dim ds As DataSet = OleDB.ExecuteDataSet(sql)
-            If ds.Tables(0).Rows.Count > 0 Then
-                Return True
-            Else
-                Return False
-            End If
+            For Each row As DataRow In ds.Tables(0).Rows
+                If PasswordMatches(row(2).ToString(), Password) Then Return True
+            Next
+            Return False
         Catch ex As Exception
             MsgBox(ex.Message + ex.Source, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "孤心夜雪提示！")
         End Try
@@ -75,5 +77,29 @@ Public Class UserInfo
             MsgBox(ex.Message + ex.Source, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "孤心夜雪提示！")
         End Try
     End Sub
+
+    ' A password is stored as "salt:hash", both in Base64, the hash made with PBKDF2. A value
+    ' already in that form, as the account window hands back an unchanged password, is kept.
+    Public Shared Function HashPassword(ByVal Password As String) As String
+        If IsHashed(Password) Then Return Password
+        Dim salt(15) As Byte
+        Security.Cryptography.RandomNumberGenerator.Create().GetBytes(salt)
+        Return Hash(Password, salt)
+    End Function
+
+    ' A password stored before passwords were hashed is still compared as plain text.
+    Public Shared Function PasswordMatches(ByVal Stored As String, ByVal Password As String) As Boolean
+        If Not IsHashed(Stored) Then Return Stored = Password
+        Return Hash(Password, Convert.FromBase64String(Stored.Substring(0, 24))) = Stored
+    End Function
+
+    Private Shared Function Hash(ByVal Password As String, ByVal salt As Byte()) As String
+        Dim key As New Security.Cryptography.Rfc2898DeriveBytes(Password, salt, 10000)
+        Return Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(key.GetBytes(32))
+    End Function
+
+    Private Shared Function IsHashed(ByVal Text As String) As Boolean
+        Return Len(Text) = 69 AndAlso Text Like "*==:*="
+    End Function
 
 End Class
