@@ -14,13 +14,14 @@ Public Class Mission
     '用于查询已保存的所以任务信息
     Public Shared Sub GetAll()
         Dim mysql As String = "select Uid from [mission]"
+        AllID.Clear()
         Try
             Dim myData As DataSet = Provider.Oledb.ExecuteDataSet(mysql)
-            AllID.Clear()
             For Each dr As DataRow In myData.Tables(0).Rows
                 AllID.Add(dr(0).ToString)
             Next
         Catch ex As Exception
+            MsgBox("读取任务失败！", MsgBoxStyle.OKOnly)
         End Try
     End Sub
 
@@ -41,6 +42,7 @@ Public Class Mission
                 show = False
             End If
         Catch ex As Exception
+            MsgBox("读取任务失败！", MsgBoxStyle.OKOnly)
         End Try
     End Sub
 
@@ -108,6 +110,7 @@ Public Class Mission
                 TodayMission = _TodayString
             End If
         Catch ex As Exception
+            TodayMission = "读取任务失败！"
         End Try
     End Function
 

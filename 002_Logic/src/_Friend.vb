@@ -36,6 +36,8 @@ Public Class _Friend
                 End If
             Next
         Catch ex As Exception
+            ' Passed on, so that no caller takes a stale or empty list for the real one.
+            Throw
         End Try
     End Sub
 
@@ -161,7 +163,7 @@ Public Class _Friend
         Dim mysql As String = "Select * from friend where uid=" & id
         Try
             Dim myData As DataSet = Provider.Oledb.ExecuteDataSet(mysql)
-            id = myData.Tables(0).Rows(0)(0).ToString
+            _Friend.id = myData.Tables(0).Rows(0)(0).ToString
             name = myData.Tables(0).Rows(0)(1).ToString
             sex = myData.Tables(0).Rows(0)(2).ToString
             birthday = myData.Tables(0).Rows(0)(3).ToString
