@@ -228,8 +228,8 @@ Partial Public Class Main
         If OnceLogin Then Return True
         Dim Password As String = Logic.NotePassword.GetPassword
         If Password = "NOTE_MASTER_PASSWORD_PLACEHOLDER" Then Return True
-        ' Only the typed input is trimmed. The stored password is compared exactly as returned.
-        If InputBox("请您输入管理密码！", "心情日记密码").Trim = Password Then
+        ' Only the typed input is trimmed. It is compared with the stored hash.
+        If UserInfo.PasswordMatches(Password, InputBox("请您输入管理密码！", "心情日记密码").Trim) Then
             OnceLogin = True
             Return True
         End If
@@ -439,6 +439,8 @@ Partial Public Class Main
             If Me.OpenOnce(NewForm) = False Then
                 NewForm.MdiParent = Me
                 NewForm.Show()
+            Else
+                NewForm.Dispose()
             End If
         Next
 
@@ -474,9 +476,10 @@ Partial Public Class Main
         Dim CheckText As String = InputBox("你要找的朋友名字：", "查找好友！")
         If CheckText = "" Then Exit Sub
         Dim TempNode As TreeNode
-        ' The search covers the group that contains the selected entry, so an entry node, not a
-        ' group, has to be selected.
-        Dim MyNode As TreeNode = TreeView1.SelectedNode.Parent
+        ' The search covers the selected group, or the group that contains the selected entry.
+        Dim MyNode As TreeNode = TreeView1.SelectedNode
+        If MyNode Is Nothing Then Exit Sub
+        If Not MyNode.Parent Is Nothing Then MyNode = MyNode.Parent
         For Each TempNode In MyNode.Nodes
             ' Like with * on both sides matches a substring of the whole node text, including the
             ' "id." prefix, so a typed number can match an id. Characters such as ?, # and [ in
@@ -494,7 +497,9 @@ Partial Public Class Main
         Dim CheckText As String = InputBox("你要找的日记标题：", "查找好友！")
         If CheckText = "" Then Exit Sub
         Dim TempNode As TreeNode
-        Dim MyNode As TreeNode = TreeView2.SelectedNode.Parent
+        Dim MyNode As TreeNode = TreeView2.SelectedNode
+        If MyNode Is Nothing Then Exit Sub
+        If Not MyNode.Parent Is Nothing Then MyNode = MyNode.Parent
         For Each TempNode In MyNode.Nodes
             If TempNode.Text Like "*" & CheckText & "*" Then
                 MyNode.Expand()
@@ -559,17 +564,15 @@ Partial Public Class Main
     Private Sub TreeView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeView1.MouseDown
         Try
             ' A right press only selects the node so that context-menu commands act on it. A left
-            ' press records the possible drag source. Pressing on empty space leaves DropNode as
-            ' it was.
+            ' press records the possible drag source. Pressing on empty space clears DropNode, so
+            ' no earlier node, from either tree, is dragged.
             If (e.Button And MouseButtons.Right) = MouseButtons.Right Then
                 Dim MyNode As TreeNode = TreeView1.GetNodeAt(e.X, e.Y)
                 If Not MyNode Is Nothing Then
                     TreeView1.SelectedNode = MyNode
                 End If
             Else
-                If Not TreeView1.GetNodeAt(e.X, e.Y) Is Nothing Then
-                    Me.DropNode = TreeView1.GetNodeAt(e.X, e.Y)
-                End If
+                Me.DropNode = TreeView1.GetNodeAt(e.X, e.Y)
             End If
         Catch ex As Exception
 
@@ -648,9 +651,7 @@ Partial Public Class Main
                     TreeView2.SelectedNode = MyNode
                 End If
             Else
-                If Not TreeView2.GetNodeAt(e.X, e.Y) Is Nothing Then
-                    Me.DropNode = TreeView2.GetNodeAt(e.X, e.Y)
-                End If
+                Me.DropNode = TreeView2.GetNodeAt(e.X, e.Y)
             End If
         Catch ex As Exception
 
