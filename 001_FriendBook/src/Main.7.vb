@@ -17,9 +17,9 @@ Partial Public Class Main
 
     Private Sub MenuItem_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles MenuItem2.DrawItem, MenuItem4.DrawItem, MenuItem5.DrawItem, MenuItem8.DrawItem, MenuItem16.DrawItem, MenuItem18.DrawItem, MenuItem19.DrawItem, MenuItem24.DrawItem, MenuItem25.DrawItem, MenuItem9.DrawItem, MenuItem26.DrawItem, MenuItem27.DrawItem, mnuNotePassword.DrawItem, mnuNoteCannelPassword.DrawItem, MenuItem15.DrawItem, MenuItem17.DrawItem, MenuItem28.DrawItem, MenuItem29.DrawItem, MenuItem30.DrawItem, MenuItem31.DrawItem, MenuItem34.DrawItem, MenuItem35.DrawItem, MenuItem7.DrawItem, MenuItem37.DrawItem, MenuItem38.DrawItem, MenuItem39.DrawItem, MenuItem40.DrawItem, MenuItem41.DrawItem, MenuItem42.DrawItem, MenuItem43.DrawItem, MenuItem45.DrawItem, MenuItem48.DrawItem, MenuItem50.DrawItem, MenuItem51.DrawItem, MenuItem53.DrawItem, MenuItem54.DrawItem, MenuItem55.DrawItem, MenuItem56.DrawItem, MenuItem57.DrawItem, MenuItem58.DrawItem, MenuItem61.DrawItem, MenuItem62.DrawItem, MenuItem36.DrawItem
         Dim point As Integer = e.Bounds.X
-        ' The strip's width and height are the item's X and Y plus MaxLength. For an item at X=0,
-        ' Y=40 it is 20 wide and 60 high, starting at the item's top.
-        Dim rect As New Rectangle(point, e.Bounds.Y, e.Bounds.X + MaxLength, e.Bounds.Y + MaxLength)
+        ' The strip's width is the item's X plus MaxLength and its height the item's. For an item
+        ' at X=0 it is 20 wide, starting at the item's top.
+        Dim rect As New Rectangle(point, e.Bounds.Y, e.Bounds.X + MaxLength, e.Bounds.Height)
         Dim lgb As New LinearGradientBrush(rect, Color.FromArgb(255, 150, 121, 251), Color.White, 0)
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             e.Graphics.FillRectangle(Brushes.OldLace, e.Bounds)
@@ -27,23 +27,28 @@ Partial Public Class Main
             e.Graphics.FillRectangle(Brushes.White, e.Bounds)
         End If
         e.Graphics.FillRectangle(lgb, rect)
+        lgb.Dispose()
         ' The text starts at X+25, past the 20-pixel strip, and the "&" mnemonic markers are
         ' removed.
-        e.Graphics.DrawString(CType(sender, MenuItem).Text.Replace("&", ""), New Font("宋体", 9), Brushes.OrangeRed, e.Bounds.X + 25, e.Bounds.Y + 5)
-        If (e.State And DrawItemState.Checked) = DrawItemState.Checked Then e.Graphics.DrawString("*", New Font("宋体", 9), Brushes.BlueViolet, e.Bounds.X + 5, e.Bounds.Y + 5)
+        Dim ItemFont As New Font("宋体", 9)
+        e.Graphics.DrawString(CType(sender, MenuItem).Text.Replace("&", ""), ItemFont, Brushes.OrangeRed, e.Bounds.X + 25, e.Bounds.Y + 5)
+        If (e.State And DrawItemState.Checked) = DrawItemState.Checked Then e.Graphics.DrawString("*", ItemFont, Brushes.BlueViolet, e.Bounds.X + 5, e.Bounds.Y + 5)
+        ItemFont.Dispose()
     End Sub
 
     Private Sub Main_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles MenuItem1.DrawItem, MenuItem10.DrawItem, MenuItem11.DrawItem, MenuItem12.DrawItem, MenuItem13.DrawItem, MenuItem14.DrawItem
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             e.Graphics.FillRectangle(Brushes.Bisque, e.Bounds)
-            e.Graphics.DrawRectangle(New Pen(Color.IndianRed), e.Bounds)
+            e.Graphics.DrawRectangle(Pens.IndianRed, e.Bounds)
         Else
             e.Graphics.FillRectangle(SystemBrushes.Control, e.Bounds)
             ' Unselected items get a border in the control colour, which paints over a border left
             ' by an earlier selection.
-            e.Graphics.DrawRectangle(New Pen(SystemColors.Control), e.Bounds)
+            e.Graphics.DrawRectangle(SystemPens.Control, e.Bounds)
         End If
-        e.Graphics.DrawString((CType(sender, MenuItem).Text).Replace("&", ""), New Font("宋体", 9), Brushes.Black, e.Bounds.X + 5, e.Bounds.Y + 4)
+        Dim ItemFont As New Font("宋体", 9)
+        e.Graphics.DrawString((CType(sender, MenuItem).Text).Replace("&", ""), ItemFont, Brushes.Black, e.Bounds.X + 5, e.Bounds.Y + 4)
+        ItemFont.Dispose()
     End Sub
 
     Private Sub Main_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles MenuItem1.MeasureItem, MenuItem10.MeasureItem, MenuItem11.MeasureItem, MenuItem12.MeasureItem, MenuItem13.MeasureItem, MenuItem14.MeasureItem
@@ -65,6 +70,7 @@ Partial Public Class Main
         Dim mypen As New Pen(Color.Purple)
         ' The line starts at X+25 to line up with the item text drawn by MenuItem_DrawItem.
         e.Graphics.DrawLine(mypen, e.Bounds.X + 25, e.Bounds.Y + 1, e.Bounds.X + e.Bounds.Width, e.Bounds.Y + 1)
+        mypen.Dispose()
     End Sub
 
     Private Sub Line_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles line1.MeasureItem, line2.MeasureItem, line3.MeasureItem, line4.MeasureItem, line5.MeasureItem, line6.MeasureItem
@@ -107,7 +113,7 @@ Partial Public Class Main
         End If
         '须注意的地方
         '1.初始条件 EndPos >= BeginPos  
-        Dim subStr As String
+        Static subStr As String
         ' This caps the visible window plus trailing spaces at MaxLength. When the test fails,
         ' subStr, Before and EndPos stay unchanged this tick.
         If EndPos - BeginPos + space <= MaxLength Then
@@ -231,10 +237,12 @@ Partial Public Class Main
             MenuItem62.Checked = True
             StatusBarPanel1.Text = "设置程序开机启动"
         End If
-        ' If StartApp throws, the exception is dropped and the check mark keeps the new state.
+        ' If StartApp throws, the error is shown and the check mark goes back to the old state.
         Try
             _public.StartApp(MenuItem62.Checked)
         Catch ex As Exception
+            MenuItem62.Checked = Not MenuItem62.Checked
+            MsgBox(ex.Message, 64, "友情小筑提示！")
         End Try
     End Sub
 #End Region

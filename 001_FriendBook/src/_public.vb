@@ -222,15 +222,18 @@ Module _public
         Else
             Key.DeleteValue("Dalnezo_FriendBook", False)
         End If
+        Key.Close()
     End Sub
 
     ''' <summary>
-    ''' Checks only that the value name exists, not which path it holds.
+    ''' Checks only that the value name exists, not which path it holds. The key is opened for
+    ''' reading only, which needs no administrator rights.
     ''' </summary>
     Public Function IsStart() As Boolean
         Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine
-        Key = Key.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+        Key = Key.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", False)
         Dim names As String() = Key.GetValueNames
+        Key.Close()
         Dim name As String
         For Each name In names
             If name = "Dalnezo_FriendBook" Then
