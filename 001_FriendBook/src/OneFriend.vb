@@ -141,10 +141,10 @@ Public Class OneFriend
     Private Sub btnGoToWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGoToWeb.Click
         Try
             ' The prefix is written back into the box, so the saved homepage includes it.
-            If Not Me.txtWeb.Text.StartsWith("http://") Then Me.txtWeb.Text = "http://" & Me.txtWeb.Text
+            If Not Me.txtWeb.Text.StartsWith("http://") AndAlso Not Me.txtWeb.Text.StartsWith("https://") Then Me.txtWeb.Text = "http://" & Me.txtWeb.Text
             Process.Start(Me.txtWeb.Text)
         Catch ex As Exception
-
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "星河提示！")
         End Try
 
     End Sub
@@ -176,6 +176,8 @@ Public Class OneFriend
             End If
         Catch ex As Exception
             MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "星河提示！")
+            ' The old picture was released above, so the default one takes its place.
+            photo.Image = ImageList1.Images(0)
         End Try
     End Sub
 
@@ -183,7 +185,7 @@ Public Class OneFriend
         Try
             Process.Start("mailto:" & Me.txtEmail.Text)
         Catch ex As Exception
-
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "星河提示！")
         End Try
 
     End Sub
