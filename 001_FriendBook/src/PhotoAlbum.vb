@@ -62,11 +62,13 @@ Public Class PhotoAlbum
 
             '从数组中查找扩展名
             For i = 0 To Exts.Length - 1
-                ' The comparison is exact and case-sensitive, so a file ending in ".JPG" is not
-                ' listed.
-                If Ext = Exts(i) Then
+                ' The extension is compared in lower case, so a file ending in ".JPG" is listed too.
+                If Ext.ToLower() = Exts(i) Then
                     '在照片集中添加一个图片
-                    ImageList2.Images.Add(Image.FromFile(FileInfo.FullName))
+                    ' A copy goes into the list, and the file itself is released at once.
+                    Using Img As Image = Image.FromFile(FileInfo.FullName)
+                        ImageList2.Images.Add(New Bitmap(Img))
+                    End Using
 
                     '在listview1中加一个项
                     LV = New ListViewItem
@@ -197,9 +199,14 @@ Public Class PhotoAlbum
             Dim FileInfo As IO.FileInfo
             For Each File In Files
                 FileInfo = New IO.FileInfo(File)
-                ' CopyTo does not overwrite, so a name already in the folder throws and stops the
-                ' remaining copies. New pictures appear only after the folder is listed again.
-                FileInfo.CopyTo(S & FileInfo.Name)
+                ' CopyTo does not overwrite: a name already in the folder is reported and skipped,
+                ' and the remaining files are still copied. New pictures appear only after the
+                ' folder is listed again.
+                Try
+                    FileInfo.CopyTo(S & FileInfo.Name)
+                Catch ex As IO.IOException
+                    MsgBox(ex.Message, MsgBoxStyle.Information, "孤心夜雪提示!")
+                End Try
             Next
         End If
     End Sub

@@ -45,7 +45,9 @@ Partial Public Class PhotoList
                 ImageList1.Images.Clear()
                 Me.Text = "好友照片从[" & FirstPhoto & "--" & LastPhoto & "]张"
                 For photo = FirstPhoto To LastPhoto
-                    ImageList1.Images.Add(Bitmap.FromFile(PhotoFile(photo).FullName))
+                    Using Img As Image = Bitmap.FromFile(PhotoFile(photo).FullName)
+                        ImageList1.Images.Add(New Bitmap(Img))
+                    End Using
                     itemphoto = New ListViewItem
                     itemphoto.ImageIndex = photocounter
                     photocounter += 1
