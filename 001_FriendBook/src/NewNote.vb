@@ -45,7 +45,8 @@ Partial Public Class newNote
                 Exit Sub
             End If
             Note.GetIDByTitle(Me.txtTitle.Text.Trim)
-            Dim ala As ArrayList = Note.AllID
+            ' A copy, since the next GetIDByTitle refills Note.AllID itself.
+            Dim ala As New ArrayList(Note.AllID)
             ' Any exception from here on skips the tree update and field clearing, so the user's
             ' text stays in the form after a failed save.
             Note.NewNote(Me.txtTitle.Text, Me.txtWeather.Text, Me.txtHeart.Text, Me.txtBody.Text, GetID(Me.cmbGroup.Text))
@@ -56,12 +57,8 @@ Partial Public Class newNote
                 Dim ii, jj As Integer
                 For ii = 0 To Note.AllID.Count - 1
                     strId = Note.AllID(ii)
-                    For jj = 0 To ala.Count - 1
-                        If ala(jj) = strId Then
-                        Else
-                            smRi = Note.AllID(ii)
-                        End If
-                    Next
+                    ' The new entry's ID is the one that none of the old IDs equals.
+                    If Not ala.Contains(strId) Then smRi = Note.AllID(ii)
                 Next
             Else
                 ' There were no IDs for this title before the insert, so the first one found is

@@ -70,7 +70,8 @@ Partial Public Class NewFriend
             Dim h As Integer, NewId As Long, tmpId As String, i As Integer
             'GetIdByName(text) 的gettext为姓名
             _Friend.GetIdByName(txtName.Text.Trim)
-            Dim AllId As ArrayList = _Friend.AllID
+            ' A copy, since the next GetIdByName refills _Friend.AllID itself.
+            Dim AllId As New ArrayList(_Friend.AllID)
             _Friend.NewFriend(txtName.Text, cmbSex.Text, mydate, txtTel.Text, txthandset.Text, txtEmail.Text, txtQQ.Text, txtWeb.Text, txtAddress.Text, "晨风联系册,我是李明,你是谁", txtOther.Text, _public.GetID(cmbGroup.Text))
             If AllId.Count > 0 Then
                 '判断新添加朋友的Id
@@ -79,11 +80,8 @@ Partial Public Class NewFriend
                 ' be picked out from those found afterwards.
                 For h = 0 To _Friend.AllID.Count - 1
                     tmpId = _Friend.AllID(h)
-                    For i = 0 To AllId.Count - 1
-                        If AllId(i) <> tmpId Then
-                            NewId = _Friend.AllID(h)
-                        End If
-                    Next
+                    ' The new contact's id is the one that none of the old ids equals.
+                    If Not AllId.Contains(tmpId) Then NewId = _Friend.AllID(h)
                 Next
             Else
                 '获取新添加朋友的Id
