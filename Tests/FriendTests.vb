@@ -159,6 +159,7 @@ Public Class FriendTests
         nf.cmbSex.Text = "男"
         nf.cmbGroup.Text = "1.我的好友"
         nf.txtBirthday.Text = Date.Today.AddDays(100).ToString("yyyy-MM-dd")
+        nf.txtWeb.Text = "https://localhost/"
         ' As if chosen in the photo dialog.
         GetType(NewFriend).GetField("Path", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(nf, NewPhoto(Path.Combine(DataFolder, "p.png")))
         Answer("OK")
@@ -168,7 +169,20 @@ Public Class FriendTests
         Photos.Add(Path.Combine(PhotoFolder, id & ".赵六.png"))
         m.TreeView1.SelectedNode = Expand(m, "1.我的好友").Nodes(0)
         m.mnuFriendShow.PerformClick()
-        Assert.Equal(7, Child(Of OneFriend)(m).photo.Image.Width)
+        Dim f As OneFriend = Child(Of OneFriend)(m)
+        Assert.Equal(7, f.photo.Image.Width)
+        ' A new photo that cannot be copied (no photo folder) leaves a picture that can be drawn.
+        Directory.Move(PhotoFolder, PhotoFolder & "-away")
+        Pick(f.OpenFileDialog1, DataFolder, "p.png")
+        Answer("OK")
+        f.MenuItem1.PerformClick()
+        Directory.Move(PhotoFolder & "-away", PhotoFolder)
+        Assert.True(f.photo.Image.Width > 0)
+        ' A secure homepage gets no second prefix. Nothing here opens it, which is told.
+        Answer("OK")
+        f.btnGoToWeb.PerformClick()
+        Assert.Equal("https://localhost/", f.txtWeb.Text)
+        Assert.Empty(Unanswered)
     End Sub
 
 End Class

@@ -59,10 +59,12 @@ Public Class MainTests
         Assert.Contains("1.日记一", Children(m))
     End Sub
 
-    ' Drags a node with the left button up onto a group in small steps, as a hand moves.
+    ' Drags a node (Nothing: empty space at the tree's foot) with the left button up onto a group
+    ' in small steps, as a hand moves.
     Private Shared Sub Drag(ByVal tree As TreeView, ByVal node As TreeNode, ByVal group As TreeNode)
-        Dim x As Integer = node.Bounds.X + 5
-        Dim y As Integer = node.Bounds.Y + node.Bounds.Height \ 2
+        Dim x As Integer = group.Bounds.X + 5
+        Dim y As Integer = tree.ClientSize.Height - 5
+        If node IsNot Nothing Then x = node.Bounds.X + 5 : y = node.Bounds.Y + node.Bounds.Height \ 2
         Dim target As Integer = group.Bounds.Y + group.Bounds.Height \ 2
         Raise(tree, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
         For at As Integer = y To target Step -3
@@ -99,6 +101,38 @@ Public Class MainTests
         Note.GetInfo(3)
         Assert.Equal(1L, Note.GroupID)
         Assert.DoesNotContain("您是否真的退出联系册！", Shown)
+        ' After a click on a note, a drag from empty space in the friend tree moves nothing.
+        Dim n3 As TreeNode = m.TreeView2.Nodes(0).Nodes(2)
+        Raise(m.TreeView2, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, n3.Bounds.X + 5, n3.Bounds.Y + 2, 0))
+        Raise(m.TreeView2, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, n3.Bounds.X + 5, n3.Bounds.Y + 2, 0))
+        Drag(m.TreeView1, Nothing, m.TreeView1.Nodes(1))
+        _Friend.GetInfo(3)
+        Assert.Equal(1L, _Friend.groupid)
+        Assert.Equal(3, m.TreeView2.Nodes(0).Nodes.Count)
+        Assert.Empty(m.TreeView1.Nodes(1).Nodes)
+    End Sub
+
+    <Fact>
+    Public Sub GroupFindSearchesTheSelectedGroupOrTheEntrysGroup()
+        AddFriend("张三", Today.AddDays(40), 1)
+        AddFriend("李四", Today.AddDays(40), 1)
+        AddNote("日记一")
+        AddNote("游记")
+        Dim m As Main = OpenMain()
+        For Each tree As TreeView In {m.TreeView1, m.TreeView2}
+            tree.SelectedNode = tree.Nodes(0)
+            Raise(tree, "DoubleClick", EventArgs.Empty)
+            tree.SelectedNode = tree.Nodes(0)
+        Next
+        Answer("李")
+        m.mnuGroupFind.PerformClick()
+        Assert.Equal("2.李四", m.TreeView1.SelectedNode.Text)
+        Answer("游")
+        m.noteFind.PerformClick()
+        Assert.Equal("2.游记", m.TreeView2.SelectedNode.Text)
+        Answer("张")
+        m.mnuGroupFind.PerformClick()
+        Assert.Equal("1.张三", m.TreeView1.SelectedNode.Text)
     End Sub
 
     <Fact>
@@ -205,13 +239,15 @@ Public Class MainTests
         Assert.False(m.mnuNoteCannelPassword.Enabled)
         Answer("pw")
         m.mnuNotePassword.PerformClick()
-        Assert.Equal("pw", Logic.NotePassword.GetPassword())
+        ' Kept hashed: the database does not hold the password itself.
+        Dim stored As String = Logic.NotePassword.GetPassword()
+        Assert.DoesNotContain("pw", stored)
         m.MenuItem13.PerformClick()
         Assert.True(m.mnuNoteCannelPassword.Enabled)
         m = OpenMain()
         Answer("bad", "OK")
         m.mnuNoteCannelPassword.PerformClick()
-        Assert.Equal("pw", Logic.NotePassword.GetPassword())
+        Assert.Equal(stored, Logic.NotePassword.GetPassword())
         Answer("pw", "Yes")
         m.mnuNoteCannelPassword.PerformClick()
         Assert.Equal("NOTE_MASTER_PASSWORD_PLACEHOLDER", Logic.NotePassword.GetPassword())

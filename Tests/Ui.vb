@@ -20,6 +20,7 @@ Public MustInherit Class UiTest
     Protected ReadOnly Unanswered As New List(Of String)
     Protected ReadOnly DataFolder As String
     Private WithEvents Pump As New Timer With {.Interval = 50}
+    Private PickDialog As FileDialog, PickNames As String, PickTicks As Integer
 
     Protected Sub New()
         DataFolder = Path.Combine(Path.GetTempPath(), "fbtest-" & Guid.NewGuid().ToString("N"))
@@ -35,6 +36,18 @@ Public MustInherit Class UiTest
             Answers.Enqueue(t)
         Next
     End Sub
+
+    ''' <summary>Answers the dialog's next showing as a user would: opens the folder, types the
+    ''' names (several in quotes) and presses Open.</summary>
+    Protected Sub Pick(ByVal dialog As FileDialog, ByVal folder As String, ByVal names As String)
+        dialog.InitialDirectory = folder
+        PickDialog = dialog
+        PickNames = names
+    End Sub
+
+    Private Function DialogPart(ByVal name As String) As Control
+        Return GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(PickDialog)
+    End Function
 
     Protected Function OpenMain() As Main
         Dim frm As New Main
@@ -57,6 +70,16 @@ Public MustInherit Class UiTest
     End Function
 
     Private Sub Pump_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Pump.Tick
+        If PickDialog IsNot Nothing AndAlso DialogPart("form").Visible Then
+            ' Mono's file view makes its thumbnails on a thread at first; closing then deadlocks.
+            PickTicks += 1
+            If PickTicks < 4 Then Exit Sub
+            DialogPart("fileNameComboBox").Text = PickNames
+            CType(DialogPart("openSaveButton"), Button).PerformClick()
+            PickDialog = Nothing
+            PickTicks = 0
+            Exit Sub
+        End If
         For Each f As Form In Application.OpenForms
             If Not f.Modal OrElse Not f.Visible Then Continue For
             ' A Login waits while its own message box is open.

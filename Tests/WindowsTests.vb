@@ -20,6 +20,8 @@ Public Class WindowsTests
         frm.txtPassword.Text = "cat"
         frm.btnAdd.PerformClick()
         Assert.True(UserInfo.Verify("tom", "cat"))
+        UserInfo.GetAll()
+        Assert.DoesNotContain("cat", UserInfo.AllPwd.ToArray())
         frm.ListView1.Items(1).Selected = True
         frm.txtUserName.Text = "jerry"
         frm.btnMod.PerformClick()
@@ -65,6 +67,37 @@ Public Class WindowsTests
         Assert.Empty(Mission.AllID)
         Assert.Empty(frm.ListView1.Items)
         Assert.Empty(Unanswered)
+    End Sub
+
+    <Fact>
+    Public Sub AlbumListsPicturesOfAnyCaseAndImportsPastANameAlreadyThere()
+        Dim root As String = Path.Combine(Application.StartupPath, "孤心夜雪电子相册")
+        Dim madeRoot As Boolean = Not Directory.Exists(root)
+        Dim folder As String = Path.Combine(root, "fbtest-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Try
+            For Each name As String In {Path.Combine(folder, "a.JPG"), Path.Combine(DataFolder, "a.JPG"), Path.Combine(DataFolder, "b.jpg")}
+                Using bmp As New Bitmap(8, 8)
+                    bmp.Save(name, ImageFormat.Jpeg)
+                End Using
+            Next
+            Dim m As Main = OpenMain()
+            m.MenuItem21.PerformClick()
+            Dim frm As PhotoAlbum = Child(Of PhotoAlbum)(m)
+            frm.TreeView2.SelectedNode = frm.TreeView2.Nodes(0)
+            Raise(frm.TreeView2, "DoubleClick", EventArgs.Empty)
+            frm.TreeView2.SelectedNode = frm.TreeView2.Nodes(0).Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = Path.GetFileName(folder))
+            Raise(frm.TreeView2, "DoubleClick", EventArgs.Empty)
+            Assert.Equal({"a.JPG"}, frm.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+            ' a.JPG is there already: it is reported, and b.jpg is still copied.
+            Pick(frm.OpenFileDialog1, DataFolder, """a.JPG"" ""b.jpg""")
+            Answer("OK")
+            frm.MenuItem8.PerformClick()
+            Assert.True(File.Exists(Path.Combine(folder, "b.jpg")))
+            Assert.Empty(Unanswered)
+        Finally
+            Directory.Delete(If(madeRoot, root, folder), True)
+        End Try
     End Sub
 
     <Fact>
