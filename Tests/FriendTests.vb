@@ -171,18 +171,21 @@ Public Class FriendTests
         m.mnuFriendShow.PerformClick()
         Dim f As OneFriend = Child(Of OneFriend)(m)
         Assert.Equal(7, f.photo.Image.Width)
-        ' A new photo that cannot be copied (no photo folder) leaves a picture that can be drawn.
+        ' From the photo page, a new photo that cannot be copied (no photo folder): the box paints
+        ' while the dialog is open and afterwards. The failure is the one message, left unanswered
+        ' (a paint of a released picture would also bring up the exit question).
+        f.TabControl1.SelectedIndex = 1
         Directory.Move(PhotoFolder, PhotoFolder & "-away")
         Pick(f.OpenFileDialog1, DataFolder, "p.png")
-        Answer("OK")
         f.MenuItem1.PerformClick()
         Directory.Move(PhotoFolder & "-away", PhotoFolder)
         Assert.True(f.photo.Image.Width > 0)
+        Assert.Equal(1, Unanswered.Count)
         ' A secure homepage gets no second prefix. Nothing here opens it, which is told.
         Answer("OK")
         f.btnGoToWeb.PerformClick()
         Assert.Equal("https://localhost/", f.txtWeb.Text)
-        Assert.Empty(Unanswered)
+        Assert.Equal(1, Unanswered.Count)
     End Sub
 
 End Class

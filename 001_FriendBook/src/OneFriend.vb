@@ -153,8 +153,9 @@ Public Class OneFriend
         Try
             Dim oldpic = photoname
             ' Released before the dialog so CopyTo can overwrite the current photo file when the
-            ' new one gets the same name.
+            ' new one gets the same name, and taken out of the box, which must not paint it now.
             photo.Image.Dispose()
+            photo.Image = Nothing
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
                 Dim fullpath = Me.OpenFileDialog1.FileName
                 Dim f As New FileInfo(fullpath)
