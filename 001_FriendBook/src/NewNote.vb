@@ -54,7 +54,7 @@ Partial Public Class newNote
             Dim strId As String
             If ala.Count > 0 Then
                 Note.GetIDByTitle(Me.txtTitle.Text)
-                Dim ii, jj As Integer
+                Dim ii As Integer
                 For ii = 0 To Note.AllID.Count - 1
                     strId = Note.AllID(ii)
                     ' The new entry's ID is the one that none of the old IDs equals.

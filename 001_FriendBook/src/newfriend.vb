@@ -67,7 +67,7 @@ Partial Public Class NewFriend
             Catch ex As Exception
                 mydate = Now
             End Try
-            Dim h As Integer, NewId As Long, tmpId As String, i As Integer
+            Dim h As Integer, NewId As Long, tmpId As String
             'GetIdByName(text) 的gettext为姓名
             _Friend.GetIdByName(txtName.Text.Trim)
             ' A copy, since the next GetIdByName refills _Friend.AllID itself.
