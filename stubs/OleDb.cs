@@ -1,5 +1,5 @@
 // Stand-in for System.Data.OleDb and the Jet 4.0 engine, which Mono does not have.
-// It holds only the members that 003_Provider/src/Oledb.cs calls and hands the SQL to
+// It holds only the members that Provider/Oledb.cs calls and hands the SQL to
 // SQLite through Mono.Data.Sqlite. The database is the file named by the connection
 // string's Data Source; when it does not exist, it is made from the script of the same
 // name with the extension .sql beside it (database\dalnezo.sql).
