@@ -23,7 +23,7 @@ Public Class Admin
                 Me.ListView1.Items.Add(UserInfo.AllUser(i))
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "孤心夜雪提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "孤心夜雪提示！")
         End Try
     End Sub
 

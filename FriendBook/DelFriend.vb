@@ -24,7 +24,7 @@ Public Class DelFriend
             ' Selecting the first group lists its friends through SelectedIndexChanged.
             ComboBox1.SelectedIndex = 0
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -40,7 +40,7 @@ Public Class DelFriend
                 Me.ListView1.Items.Add(item)
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -51,7 +51,7 @@ Public Class DelFriend
                 lvl.Checked = Me.CheckBox1.Checked
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -62,7 +62,7 @@ Public Class DelFriend
                 lvl.Checked = Not lvl.Checked
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -82,7 +82,7 @@ Public Class DelFriend
             Next
             ComboBox1_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 

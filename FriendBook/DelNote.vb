@@ -16,7 +16,7 @@ Public Class DelNote
             Next
             Me.ComboBox1.SelectedIndex = 0
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -29,7 +29,7 @@ Public Class DelNote
                 Me.ListView1.Items.Add(Note.AllID(i) & "." & Note.AllNote(i))
             Next
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -62,7 +62,7 @@ Public Class DelNote
             Next
             Call ComboBox1_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 

@@ -24,7 +24,7 @@ Public Class FindFriend
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             If TextBox1.Text.Trim = "" Then
-                MsgBox("请输入要查找的内容！", 64, "晨风提示！")
+                MsgBox("请输入要查找的内容！", MsgBoxStyle.Information, "晨风提示！")
                 Exit Sub
             End If
             _Friend.CaseFind(Columns(ComboBox1.SelectedIndex), TextBox1.Text.Trim)
@@ -34,7 +34,7 @@ Public Class FindFriend
                 ListBox1.Items.Add(_Friend.AllID(i) & "." & _Friend.AllNames(i))
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -55,7 +55,7 @@ Public Class FindFriend
                 info.Dispose()
             End If
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 

@@ -15,7 +15,7 @@ Public Class FindNote
         Dim i As Integer
         Try
             If Me.TextBox1.Text.Trim = "" Then
-                MsgBox("请输入要查找的内容！", 64, "孤心夜雪提示！")
+                MsgBox("请输入要查找的内容！", MsgBoxStyle.Information, "孤心夜雪提示！")
                 Exit Sub
             End If
             Note.CaseFind(Columns(Me.ComboBox1.SelectedIndex), Me.TextBox1.Text.Trim)
@@ -24,7 +24,7 @@ Public Class FindNote
                 Me.ListView1.Items.Add(Note.AllID(i) & "." & Note.AllNote(i))
             Next
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -33,7 +33,7 @@ Public Class FindNote
             If Me.ListView1.SelectedItems.Count = 0 Then Exit Sub
             Dim ItemText As String = Me.ListView1.SelectedItems(0).Text
             Note.GetInfo(GetID(ItemText))
-            Dim SL As New OneNote(GetID(ItemText), GetName(ItemText), CStr(Note.GroupID) & "." & Logic.NoteGroup.GetInfo(Note.GroupID))
+            Dim SL As New OneNote(GetID(ItemText), GetName(ItemText), Note.GroupID & "." & Logic.NoteGroup.GetInfo(Note.GroupID))
             Dim m As Main = Me.MdiParent
             If m.OpenOnce(SL) = False Then
                 SL.MdiParent = m
@@ -42,7 +42,7 @@ Public Class FindNote
                 SL.Dispose()
             End If
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 

@@ -51,7 +51,7 @@ Public Class FriendGroup
                 Me.ComboBox2.Items.Add(Logic.FriendGroup.AllId(i) & "." & Logic.FriendGroup.AllGroupName(i))
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -103,7 +103,7 @@ Public Class FriendGroup
             ' Reload so the list and both combo boxes drop the deleted group.
             FriendGroup_Load(Nothing, Nothing)
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -146,7 +146,7 @@ Public Class FriendGroup
                 End If
             End While
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -163,7 +163,7 @@ Public Class FriendGroup
                 Me.Button3.Enabled = True
             End If
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -174,7 +174,7 @@ Public Class FriendGroup
                 lvl.Checked = Me.CheckBox1.Checked
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -189,7 +189,7 @@ Public Class FriendGroup
                 End If
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -207,7 +207,7 @@ Public Class FriendGroup
                 Me.ListView2.Items.Add(item)
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -224,7 +224,7 @@ Public Class FriendGroup
             ' Reload the source group so moved friends disappear from the list.
             ComboBox1_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 

@@ -194,7 +194,7 @@ Partial Public Class Main
             Case Else
                 TempNode.Nodes.Clear()
                 Dim MyNode As TreeNode
-                For I = 0 To CInt(_Friend.AllNames.Count - 1)
+                For I = 0 To _Friend.AllNames.Count - 1
                     MyNode = New TreeNode
                     MyNode.Text = _Friend.AllID(I) & "." & _Friend.AllNames(I)
                     TempNode.Nodes.Add(MyNode)
@@ -213,7 +213,7 @@ Partial Public Class Main
             Case Else
                 TempNode.Nodes.Clear()
                 Dim MyNode As TreeNode
-                For I = 0 To CInt(Note.AllNote.Count - 1)
+                For I = 0 To Note.AllNote.Count - 1
                     MyNode = New TreeNode
                     MyNode.Text = Note.AllID(I) & "." & Note.AllNote(I)
                     TempNode.Nodes.Add(MyNode)
@@ -233,7 +233,7 @@ Partial Public Class Main
             OnceLogin = True
             Return True
         End If
-        MsgBox("密码错误！您无权查看心情日记", 64, "友情小筑提示！")
+        MsgBox("密码错误！您无权查看心情日记", MsgBoxStyle.Information, "友情小筑提示！")
         Return False
     End Function
 
@@ -241,7 +241,7 @@ Partial Public Class Main
         If File.Exists(Application.StartupPath & "\help.exe") Then
             System.Diagnostics.Process.Start(Application.StartupPath & "\help.exe")
         Else
-            MsgBox("找不到帮助文件！", 64, "友情小筑提示！")
+            MsgBox("找不到帮助文件！", MsgBoxStyle.Information, "友情小筑提示！")
         End If
     End Sub
 
@@ -415,7 +415,7 @@ Partial Public Class Main
 
         birthday()
         If birthdayIds.Count = 0 Then
-            MsgBox("今天你没有同学过生日！", 64, "友情小筑提示！")
+            MsgBox("今天你没有同学过生日！", MsgBoxStyle.Information, "友情小筑提示！")
             StatusBarPanel1.Text = "今天没有过生日的人！"
             Exit Sub
         End If
@@ -511,7 +511,7 @@ Partial Public Class Main
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         If ClearPhoto() Then
-            MsgBox("无用照片已经全部删除！", 64, "友情小筑提示！")
+            MsgBox("无用照片已经全部删除！", MsgBoxStyle.Information, "友情小筑提示！")
         End If
         StatusBarPanel1.Text = "清空无用的照片！"
     End Sub

@@ -173,25 +173,25 @@ Partial Public Class Main
     Private Sub mnuGroupTotal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGroupTotal.Click
         Dim MyNode As TreeNode = TreeView1.SelectedNode
         If MyNode Is Nothing Then Exit Sub
-        MsgBox("[" & GetName(MyNode.Text) & "]组共有" & _Friend.Total(GetID(MyNode.Text)) & "位朋友！", 64, "友情小筑提示！")
+        MsgBox("[" & GetName(MyNode.Text) & "]组共有" & _Friend.Total(GetID(MyNode.Text)) & "位朋友！", MsgBoxStyle.Information, "友情小筑提示！")
     End Sub
 
     Private Sub noteGroupTotal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noteGroupTotal.Click
         Dim MyNode As TreeNode = TreeView2.SelectedNode
         If MyNode Is Nothing Then Exit Sub
         If Not Me.CanReadNote() Then Exit Sub
-        MsgBox("[" & GetName(MyNode.Text) & "]组共有" & Note.Total(GetID(MyNode.Text)) & "篇日记！", 64, "友情小筑提示！")
+        MsgBox("[" & GetName(MyNode.Text) & "]组共有" & Note.Total(GetID(MyNode.Text)) & "篇日记！", MsgBoxStyle.Information, "友情小筑提示！")
     End Sub
 
     Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
         StatusBarPanel1.Text = "好友总数！"
-        MsgBox("您共有" & _Friend.Total() & "位朋友！", 64, "友情小筑提示！")
+        MsgBox("您共有" & _Friend.Total() & "位朋友！", MsgBoxStyle.Information, "友情小筑提示！")
     End Sub
 
     Private Sub MenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem34.Click
         If Not Me.CanReadNote() Then Exit Sub
         StatusBarPanel1.Text = "日记总数！"
-        MsgBox("您共有" & Note.Total() & "篇日记！", 64, "友情小筑提示！")
+        MsgBox("您共有" & Note.Total() & "篇日记！", MsgBoxStyle.Information, "友情小筑提示！")
     End Sub
 
     Private Sub mnuGroupAdmin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGroupAdmin.Click
@@ -301,7 +301,7 @@ Partial Public Class Main
         For Each Name In BirthdayNames
             Names = Names & "[" & Name & "]"
         Next
-        MsgBox("今天是" & Names & "的生日！", 64, "友情小筑提示！")
+        MsgBox("今天是" & Names & "的生日！", MsgBoxStyle.Information, "友情小筑提示！")
     End Sub
 
     Private Sub btnLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLock.Click

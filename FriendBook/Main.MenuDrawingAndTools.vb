@@ -242,7 +242,7 @@ Partial Public Class Main
             _public.StartApp(MenuItem62.Checked)
         Catch ex As Exception
             MenuItem62.Checked = Not MenuItem62.Checked
-            MsgBox(ex.Message, 64, "友情小筑提示！")
+            MsgBox(ex.Message, MsgBoxStyle.Information, "友情小筑提示！")
         End Try
     End Sub
 #End Region

@@ -28,7 +28,7 @@ Public Class MissionMsg
                 Me.ListView1.Items.Add(item)
             Next
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "星河提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "星河提示！")
         End Try
     End Sub
 

@@ -37,7 +37,7 @@ Public Class MoveFriend
             Next
             ComboBox1.SelectedItem = OldGroup
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 
@@ -62,7 +62,7 @@ Public Class MoveFriend
             End If
             Me.Close()
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 

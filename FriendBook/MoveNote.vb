@@ -26,7 +26,7 @@ Public Class MoveNote
             Next
             Me.ComboBox1.Text = GroupString
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -43,7 +43,7 @@ Public Class MoveNote
             End If
             Me.Close()
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 

@@ -18,13 +18,11 @@ Partial Public Class newNote
 
 
 
-    Private Sub NewFriend_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub NewNote_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim Index As Integer
-            Dim Count As Object
             Logic.NoteGroup.AllGroup()
-            Count = Logic.NoteGroup.AllGroupName.Count
-            For Index = 0 To Count - 1
+            For Index = 0 To Logic.NoteGroup.AllGroupName.Count - 1
                 Me.cmbGroup.Items.Add(Logic.NoteGroup.AllId(Index) & "." & Logic.NoteGroup.AllGroupName(Index))
             Next
         Catch eee As Exception
@@ -46,31 +44,31 @@ Partial Public Class newNote
             End If
             Note.GetIDByTitle(Me.txtTitle.Text.Trim)
             ' A copy, since the next GetIDByTitle refills Note.AllID itself.
-            Dim ala As New ArrayList(Note.AllID)
+            Dim OldIds As New ArrayList(Note.AllID)
             ' Any exception from here on skips the tree update and field clearing, so the user's
             ' text stays in the form after a failed save.
             Note.NewNote(Me.txtTitle.Text, Me.txtWeather.Text, Me.txtHeart.Text, Me.txtBody.Text, GetID(Me.cmbGroup.Text))
-            Dim smRi As Long
+            Dim NewId As Long
             Dim strId As String
-            If ala.Count > 0 Then
+            If OldIds.Count > 0 Then
                 Note.GetIDByTitle(Me.txtTitle.Text)
                 Dim ii As Integer
                 For ii = 0 To Note.AllID.Count - 1
                     strId = Note.AllID(ii)
                     ' The new entry's ID is the one that none of the old IDs equals.
-                    If Not ala.Contains(strId) Then smRi = Note.AllID(ii)
+                    If Not OldIds.Contains(strId) Then NewId = Note.AllID(ii)
                 Next
             Else
                 ' There were no IDs for this title before the insert, so the first one found is
                 ' the new entry.
                 Note.GetIDByTitle(Me.txtTitle.Text)
-                smRi = Note.AllID(0)
+                NewId = Note.AllID(0)
 
 
             End If
             '加回列表
             Dim newNode As New TreeNode
-            newNode.Text = smRi & "." & Me.txtTitle.Text.Trim
+            newNode.Text = NewId & "." & Me.txtTitle.Text.Trim
             ' If MdiParent is not Main, this throws and the error goes to the message box.
             Dim objMain As Main = CType(Me.MdiParent, Main)
             For Each v As TreeNode In objMain.TreeView2.Nodes '遍历组点

@@ -45,7 +45,7 @@ Partial Class NoteGroup
                 Me.ComboBox2.Items.Add(Logic.NoteGroup.AllId(i) & "." & Logic.NoteGroup.AllGroupName(i))
             Next
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -81,7 +81,7 @@ Partial Class NoteGroup
             End If
             Call Me.NoteGroup_Load(Nothing, Nothing)
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -110,7 +110,7 @@ Partial Class NoteGroup
                 End If
             End While
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -161,7 +161,7 @@ Partial Class NoteGroup
                 Me.ListView2.Items.Add(item)
             Next
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 
@@ -179,7 +179,7 @@ Partial Class NoteGroup
             ' Reloads the source group so moved entries disappear.
             Call Me.ComboBox1_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
-            MsgBox(ex.Message & ex.Source, 64, "日记本提示！")
+            MsgBox(ex.Message & ex.Source, MsgBoxStyle.Information, "日记本提示！")
         End Try
     End Sub
 

@@ -38,8 +38,7 @@ Public Class OneFriend
         Dim i As Integer
         Try
             Logic.FriendGroup.AllGroup()
-            Dim count As Object = Logic.FriendGroup.AllGroupName.Count
-            For i = 0 To count - 1
+            For i = 0 To Logic.FriendGroup.AllGroupName.Count - 1
                 ' Items use the same "id.name" form that GetID is given on save.
                 cmbGroup.Items.Add(Logic.FriendGroup.AllId(i) & "." & Logic.FriendGroup.AllGroupName(i))
             Next

@@ -13,7 +13,7 @@ Public Class OneNote
     Public Sub New(ByVal id As Long, ByVal title As String, ByVal GroupString As String)
         Me.New()
 
-        Me.Text = CStr(id) & "." & title
+        Me.Text = id & "." & title
         NoteID = id
         NoteTitle = title
         NoteGroup = GroupString

@@ -32,10 +32,10 @@ Public Class OnePhoto
                 ' Mono opens the file only by its mapped full name.
                 PictureBox1.Image = Image.FromFile(New FileInfo(PhotoPath).FullName)
             Else
-                MsgBox("[" & FriendName & "]还没有照片！", 64, "晨风提示！")
+                MsgBox("[" & FriendName & "]还没有照片！", MsgBoxStyle.Information, "晨风提示！")
             End If
         Catch ex As System.Exception
-            MsgBox(ex.Message + ex.Source, 64, "晨风提示！")
+            MsgBox(ex.Message + ex.Source, MsgBoxStyle.Information, "晨风提示！")
         End Try
     End Sub
 

@@ -44,10 +44,10 @@ Public Class TopTenNote
             If TreeView1.SelectedNode Is Nothing Then Exit Sub
             Dim SelectTreeNode As TreeNode = TreeView1.SelectedNode '选中的节点
             ' -1 means all groups, so the entry's group must be looked up from the entry itself.
-            Dim GroupString As String = CStr(NoteGroupID) & "." & NoteGroupName
+            Dim GroupString As String = NoteGroupID & "." & NoteGroupName
             If NoteGroupID = -1 Then
                 Note.GetInfo(GetID(SelectTreeNode.Text))
-                GroupString = CStr(Note.GroupID) & "." & Logic.NoteGroup.GetInfo(Note.GroupID)
+                GroupString = Note.GroupID & "." & Logic.NoteGroup.GetInfo(Note.GroupID)
             End If
             Dim SL As New OneNote(GetID(SelectTreeNode.Text), GetName(SelectTreeNode.Text), GroupString)
             Dim Fm As Form

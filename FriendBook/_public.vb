@@ -89,16 +89,14 @@ Module _public
     ''' throws, and non-numeric text makes Long.Parse throw.
     ''' </summary>
     Public Function GetID(ByVal str As String) As Long
-        Dim strid As String = str.Substring(0, str.IndexOf("."))
-        Return Long.Parse(strid)
+        Return Long.Parse(str.Substring(0, str.IndexOf(".")))
     End Function
     ''' <summary>
     ''' Returns everything after the first dot, so "12.abc.jpg" gives "abc.jpg". With no dot, the
     ''' whole string is returned.
     ''' </summary>
     Public Function GetName(ByVal str As String) As String
-        Dim Name As String = str.Substring(str.IndexOf(".") + 1)
-        Return Name
+        Return str.Substring(str.IndexOf(".") + 1)
 
     End Function
     ''' <summary>

@@ -150,8 +150,7 @@ Public Class Note
     Public Shared Function Total(ByVal GroupID As Long)
         Dim sql As String = "select count(*) from [note] where [nGroupid]=" & GroupID
         Try
-            Dim temp As String = OleDB.ExecuteOne(sql).ToString()
-            Return temp
+            Return OleDB.ExecuteOne(sql).ToString()
         Catch ex As Exception
             MsgBox(ex.Source + ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "孤心夜雪提示!")
         End Try
@@ -160,8 +159,7 @@ Public Class Note
     Public Shared Function Total()
         Dim sql As String = "select count(*) from [note]"
         Try
-            Dim temp As String = OleDB.ExecuteOne(sql).ToString()
-            Return temp
+            Return OleDB.ExecuteOne(sql).ToString()
         Catch ex As Exception
             MsgBox(ex.Source + ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "孤心夜雪提示!")
         End Try

@@ -17,8 +17,7 @@ Public Class NotePassword
         Dim sql As String
         sql = "select [password] from [notepassword] where uid=1"
         Try
-            Dim temp As String = OleDB.ExecuteOne(sql).ToString()
-            Return temp
+            Return OleDB.ExecuteOne(sql).ToString()
         Catch ex As Exception
             MsgBox(ex.Source + ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "孤心夜雪提示！")
         End Try

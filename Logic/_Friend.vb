@@ -256,7 +256,7 @@ Public Class _Friend
 
     '将朋友转移到另外的群组
     Public Shared Sub MoveToGroup(ByVal id As Long, ByVal Groupid As Long)
-        Dim mysql As Object = "update [Friend] set Groupid=" & Groupid & " where uid=" & id
+        Dim mysql As String = "update [Friend] set Groupid=" & Groupid & " where uid=" & id
         Try
             Provider.Oledb.Execute(mysql)
         Catch ex As Exception
@@ -267,7 +267,7 @@ Public Class _Friend
     '更新相片
     Public Shared Sub UpdatePhoto(ByVal id As Long, ByVal photoPath As String)
         Provider.Oledb.replace(photoPath)
-        Dim mysql As Object = "update [friend] set photo='" & photoPath & "' where uid=" & id
+        Dim mysql As String = "update [friend] set photo='" & photoPath & "' where uid=" & id
         Try
             Provider.Oledb.Execute(mysql)
         Catch ex As Exception
