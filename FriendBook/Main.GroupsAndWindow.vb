@@ -250,7 +250,7 @@ Partial Public Class Main
 
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
         StatusBarPanel1.Text = "备份数据库！"
-        DackupData()
+        BackupData()
     End Sub
 
     Private Sub MenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click

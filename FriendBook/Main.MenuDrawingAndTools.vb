@@ -61,7 +61,6 @@ Partial Public Class Main
         ' width of 3.
         str = str.Substring(0, str.IndexOf("(") + 1)
         Length = str.Length
-        Dim s As SizeF = e.Graphics.MeasureString("宋体", Me.Font)
         e.ItemHeight = 18
         e.ItemWidth = 14 * Length + 3
     End Sub

@@ -18,7 +18,7 @@ Module _public
     ''' Overwrites any earlier .bak copy. If the database file is missing, nothing is copied and no
     ''' message is shown.
     ''' </summary>
-    Public Sub DackupData()
+    Public Sub BackupData()
         Try
             Dim result As DialogResult
             result = MsgBox("您是否真的备份数据库！", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "晨风提示！")
@@ -41,7 +41,7 @@ Module _public
         Try
             If Not File.Exists(Application.StartupPath + "\database\dalnezo.dat.bak") Then
                 If MsgBox("您未备份过数据库！是否现在就备份！", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "晨风提示！") = DialogResult.Yes Then
-                    DackupData()
+                    BackupData()
                 End If
             Else
                 If MsgBox("您是否真的还原数据库！", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "晨风提示！") = DialogResult.Yes Then
